@@ -57,6 +57,7 @@ Public Class dlgComPort
             For Each queryObj As ManagementObject In searcher.Get()
                 portNameData = queryObj("ProviderType").ToString & " - " & queryObj("Name").ToString
                 comPortNumber = queryObj("DeviceID").ToString.Substring(3)
+                identSerialPorts.Add(comPortNumber, portNameData)
 
             Next
         Catch ex As Exception
