@@ -32,15 +32,14 @@ Public Class dlgComPort
             "Select Name from Win32_PnPEntity")
 
             For Each queryObj As ManagementObject In searcher.Get()
-                If queryObj("Name").ToString.ToUpper.Contains("(COM") Then
+                If Convert.ToString(queryObj("Name")).ToUpper.Contains("(COM") Then
                     portNameData = queryObj("Name").ToString
                     ' Takes what follows "(COM" and drops the closing bracket, so "USB Serial
                     ' Device (COM3)" gives the key "3".
                     comPortNumber = queryObj("Name").ToString.Substring(queryObj("Name").ToString.IndexOf("(COM") + 4)
                     comPortNumber = comPortNumber.TrimEnd(")")
-                    ' A port number seen twice makes Add throw, which ends this loop through the
-                    ' Catch below.
-                    identPnpPorts.Add(comPortNumber, portNameData)
+                    ' A port number seen twice keeps its first entry.
+                    If identPnpPorts.ContainsKey(comPortNumber) = False Then identPnpPorts.Add(comPortNumber, portNameData)
                 End If
 
             Next
@@ -55,7 +54,7 @@ Public Class dlgComPort
                                                "Select DeviceID, Name, ProviderType from win32_SerialPort")
 
             For Each queryObj As ManagementObject In searcher.Get()
-                portNameData = queryObj("ProviderType").ToString & " - " & queryObj("Name").ToString
+                portNameData = Convert.ToString(queryObj("ProviderType")) & " - " & Convert.ToString(queryObj("Name"))
                 comPortNumber = queryObj("DeviceID").ToString.Substring(3)
                 identSerialPorts.Add(comPortNumber, portNameData)
 

@@ -34,18 +34,23 @@ Public Class DialogTests
     <Fact>
     Sub ListsOneRowAPortNumberInNumericOrderWithTheSerialPortWinning()
         Dim data As String = IO.Path.GetTempFileName()
+        ' A device with no name, or a port number seen twice, must not cut off the ports after it.
         IO.File.WriteAllLines(data, {
+            "Win32_PnPEntity",
             "Win32_PnPEntity" & vbTab & "Name=USB Serial Device (COM10)",
             "Win32_PnPEntity" & vbTab & "Name=PCI Express Root Port",
             "Win32_PnPEntity" & vbTab & "Name=Communications Port (COM9)",
-            "Win32_SerialPort" & vbTab & "DeviceID=COM9" & vbTab & "Name=Modem (COM9)" & vbTab & "ProviderType=Modem Device",
-            "Win32_SerialPort" & vbTab & "DeviceID=COM2" & vbTab & "Name=Serial (COM2)" & vbTab & "ProviderType=RS232 Serial Port"})
+            "Win32_PnPEntity" & vbTab & "Name=Standard Modem (COM10)",
+            "Win32_PnPEntity" & vbTab & "Name=Bluetooth Link (COM4)",
+            "Win32_SerialPort" & vbTab & "DeviceID=COM2" & vbTab & "ProviderType=RS232 Serial Port",
+            "Win32_SerialPort" & vbTab & "DeviceID=COM9" & vbTab & "Name=Modem (COM9)" & vbTab & "ProviderType=Modem Device"})
         Environment.SetEnvironmentVariable("WMI_DATA", data)
 
         Dim form = New StartedApplication().OpenMainForm()
         Dim rows = form.ListView1.Items.Cast(Of ListViewItem)().Select(
             Function(item) String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
-        Assert.Equal({"COM:|2|RS232 Serial Port - Serial (COM2)",
+        Assert.Equal({"COM:|2|RS232 Serial Port - ",
+                      "COM:|4|Bluetooth Link (COM4)",
                       "COM:|9|Modem Device - Modem (COM9)",
                       "COM:|10|USB Serial Device (COM10)"}, rows)
         form.Close()
