@@ -85,7 +85,6 @@ Public Class dlgComPort
             ListView1.Items.Add(item)
 
         Next
-        Dim newColumn As ColumnHeader = ListView1.Columns(1)
 
 
         ' Sort.
